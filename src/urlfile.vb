@@ -50,6 +50,7 @@ Public Class urlfile
 
     End Sub
     Sub rdurl()
+        _arurl.Clear()
         Dim sr As New StreamReader(Application.StartupPath & SAVE_URL)
 
         Dim url As String
@@ -57,7 +58,6 @@ Public Class urlfile
         url = sr.ReadLine()
 
         While Not IsNothing(url)
-            ' The list is not cleared here, so each call adds the whole file again.
             _arurl.Add(url)
 
             url = sr.ReadLine
