@@ -7,8 +7,8 @@ Public Class urlfile
     Dim _arurl As New List(Of String)
 
     Sub saveurl(ByVal urlst As String)
-        ' The file must already exist; StreamReader does not create it.
-        Dim sr As New StreamReader(Application.StartupPath & SAVE_URL)
+        ' OpenOrCreate makes the file, empty, on the first save.
+        Dim sr As New StreamReader(New FileStream(Application.StartupPath & SAVE_URL, FileMode.OpenOrCreate, FileAccess.Read))
         Dim readurl As String
 
         readurl = sr.ReadLine
@@ -51,6 +51,7 @@ Public Class urlfile
     End Sub
     Sub rdurl()
         _arurl.Clear()
+        If Not File.Exists(Application.StartupPath & SAVE_URL) Then Exit Sub
         Dim sr As New StreamReader(Application.StartupPath & SAVE_URL)
 
         Dim url As String
@@ -74,9 +75,10 @@ Public Class urlfile
     End Property
 
     Sub readhome()
+        If Not File.Exists(Application.StartupPath & SAVE_HOME) Then Exit Sub
         Dim sr As New StreamReader(Application.StartupPath & SAVE_HOME)
 
-        ' Only the first line is read; an empty file leaves homeurl as Nothing.
+        ' Only the first line is read; a missing or empty file leaves homeurl as Nothing.
         _homeurl = sr.ReadLine
 
         sr.Close()

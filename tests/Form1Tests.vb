@@ -43,11 +43,20 @@ Public Class Form1Tests
             Assert.Equal({"http://a.example/", "http://b.example/"}, Items(f))
             Assert.Equal("http://home.example/", f.Controls("TextBox1").Text)
         End Using
+        ' Neither file made yet: an empty list and address box.
+        File.Delete(Path.Combine(Application.StartupPath, "saveurl.txt"))
+        File.Delete(Path.Combine(Application.StartupPath, "savehome.txt"))
+        Using f As New Form1
+            f.Show()
+            Assert.Empty(Items(f))
+            Assert.Equal("", f.Controls("TextBox1").Text)
+        End Using
     End Sub
 
     <Fact>
     Public Sub BookmarkAddsEachAddressOnce()
         Using f = Start("", "")
+            File.Delete(Path.Combine(Application.StartupPath, "saveurl.txt"))
             Assert.Equal(0, Answer(DialogResult.OK, Sub() Click(f, "Button1", "http://a.example/")))
             Assert.Equal(0, Answer(DialogResult.OK, Sub() Click(f, "Button1", "http://b.example/")))
             Assert.Equal(1, Answer(DialogResult.OK, Sub() Click(f, "Button1", "http://a.example/")))
