@@ -51,7 +51,9 @@ Public Class urlfile
     End Sub
     Sub rdurl()
         _arurl.Clear()
-        If Not File.Exists(Application.StartupPath & SAVE_URL) Then Exit Sub
+        If Not File.Exists(Application.StartupPath & SAVE_URL) Then
+            Exit Sub
+        End If
         Dim sr As New StreamReader(Application.StartupPath & SAVE_URL)
 
         Dim url As String
@@ -75,7 +77,9 @@ Public Class urlfile
     End Property
 
     Sub readhome()
-        If Not File.Exists(Application.StartupPath & SAVE_HOME) Then Exit Sub
+        If Not File.Exists(Application.StartupPath & SAVE_HOME) Then
+            Exit Sub
+        End If
         Dim sr As New StreamReader(Application.StartupPath & SAVE_HOME)
 
         ' Only the first line is read; a missing or empty file leaves homeurl as Nothing.

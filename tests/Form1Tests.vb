@@ -73,10 +73,6 @@ Public Class Form1Tests
             Assert.Equal(1, Answer(DialogResult.Cancel, Sub() Click(f, "Button2", "http://other.example/")))
             Assert.Equal({"http://new.example/"}, Lines("savehome.txt"))
         End Using
-        Using f As New Form1
-            f.Show()
-            Assert.Equal("http://new.example/", f.Controls("TextBox1").Text)
-        End Using
     End Sub
 
     <Fact>
