@@ -36,16 +36,13 @@ Public Class urlfile
     End Sub
     Sub savehome(ByVal urltxt As String)
         Dim answer As MsgBoxResult = MsgBox("URLを保存しますか？", MsgBoxStyle.OkCancel)
-        Dim flg As Boolean = (answer = MsgBoxResult.Ok)
-        If flg = True Then
+        If answer = MsgBoxResult.Ok Then
             ' False overwrites, so only one home address is kept.
             Dim sw As New StreamWriter(Application.StartupPath & SAVE_HOME, False)
             sw.WriteLine(urltxt)
             sw.Close()
 
             MsgBox("保存が完了しました。")
-        ElseIf flg = True Then
-            Exit Sub
         End If
 
     End Sub
